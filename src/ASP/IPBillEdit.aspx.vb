@@ -9,6 +9,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Partial Public Class ip_ipbilledit_aspx
     Inherits Global.IP_IPBillEdit
+    Implements System.Web.SessionState.IRequiresSessionState
 
     ''' <summary>
     ''' These are shared by every instance of the page. The setup in the constructor runs only while
@@ -18,39 +19,6 @@ Partial Public Class ip_ipbilledit_aspx
     Private Shared __stringResource As Object
     Private Shared __fileDependencies As Object
 
-    Protected WithEvents Head1 As HtmlHead
-    Protected WithEvents ScriptManager1 As ScriptManager
-    Protected WithEvents txtPatientID As HtmlInputText
-    Protected WithEvents btnPatientSearch As Button
-    Protected WithEvents btnAdvance As Button
-    Protected WithEvents btLabBill As Button
-    Protected WithEvents btLabBillDetl As Button
-    Protected WithEvents btRoomRent As Button
-    Protected WithEvents btRoomRentDetl As Button
-    Protected WithEvents btLabBottomRate As Button
-    Protected WithEvents btPharmBill As Button
-    Protected WithEvents Button6 As Button
-    Protected WithEvents hdIpno As HtmlInputHidden
-    Protected WithEvents hdPtno As HtmlInputHidden
-    Protected WithEvents hdDoCode As HtmlInputHidden
-    Protected WithEvents hdAdmDate As HtmlInputHidden
-    Protected WithEvents hdUpToDate As HtmlInputHidden
-    Protected WithEvents hdBmcSlNo As HtmlInputHidden
-    Protected WithEvents hdRmcSlno As HtmlInputHidden
-    Protected WithEvents hdOccupByRent As HtmlInputHidden
-    Protected WithEvents hdCoPayBasedOn As HtmlInputHidden
-    Protected WithEvents hdSelectdBmcSlno As HtmlInputHidden
-    Protected WithEvents hdSelectedSlNo As HtmlInputHidden
-    Protected WithEvents hdLabDetlEdited As HtmlInputHidden
-    Protected WithEvents txtadmdate As HtmlInputText
-    Protected WithEvents txtdate As HtmlInputText
-    Protected WithEvents txtupto As HtmlInputText
-    Protected WithEvents txtsaltn As HtmlInputText
-    Protected WithEvents txtname As HtmlInputText
-    Protected WithEvents lblPolicy As HtmlGenericControl
-    Protected WithEvents txtcategory As HtmlInputText
-    Protected WithEvents txtdoctor As HtmlInputText
-    Protected WithEvents txtbedno As HtmlInputText
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Public Sub New()

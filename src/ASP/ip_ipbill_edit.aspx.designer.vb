@@ -7,26 +7,6 @@ Namespace ASP
 Partial Public Class ip_ipbilledit_aspx
     Inherits Global.IP_IPBillEdit
 
-    '''<summary>
-    '''rptMainData control.
-    '''</summary>
-    Protected WithEvents rptMainData As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''UpdatePanel1 control.
-    '''</summary>
-    Protected WithEvents UpdatePanel1 As Global.System.Web.UI.UpdatePanel
-
-    '''<summary>
-    '''UpdatePanel2 control.
-    '''</summary>
-    Protected WithEvents UpdatePanel2 As Global.System.Web.UI.UpdatePanel
-
-    '''<summary>
-    '''rptAdvance control.
-    '''</summary>
-    Protected WithEvents rptAdvance As Global.System.Web.UI.WebControls.Repeater
-
     Public Sub __DataBinding__control26(ByVal sender As Object, ByVal e As EventArgs)
         Dim item As RepeaterItem
         Dim input As HtmlInputText = CType(sender, HtmlInputText)
