@@ -159,8 +159,8 @@ Partial Class IP_IPBillEdit
                 For sg As Integer = 0 To surgotherdt.Rows.Count - 1
                     Dim newRow As DataRow = dt.NewRow()
                     newRow("Slno") = Slno
-                    newRow("Category") = surgotherdt.Rows(0)("PCC_DESC").ToString()
-                    newRow("CategoryCode") = surgotherdt.Rows(0)("PC_CODE").ToString()
+                    newRow("Category") = surgotherdt.Rows(sg)("PCC_DESC").ToString()
+                    newRow("CategoryCode") = surgotherdt.Rows(sg)("PC_CODE").ToString()
                     newRow("Grossamnt") = Convert.ToDouble(surgotherdt.Rows(sg)("SRN_QTY").ToString()) * Convert.ToDouble(surgotherdt.Rows(sg)("SRN_RATE").ToString())
                     newRow("discount") = surgotherdt.Rows(sg)("SRN_DISCOUNT").ToString()
                     newRow("retamnt") = "0.00"
@@ -204,8 +204,8 @@ Partial Class IP_IPBillEdit
                 For lab As Integer = 0 To labdtls.Rows.Count - 1
                     Dim newRow As DataRow = dt.NewRow()
                     newRow("Slno") = Slno
-                    newRow("Category") = labdtls.Rows(0)("PDC_DESC").ToString()
-                    newRow("CategoryCode") = labdtls.Rows(0)("PC_CODE").ToString()
+                    newRow("Category") = labdtls.Rows(lab)("PDC_DESC").ToString()
+                    newRow("CategoryCode") = labdtls.Rows(lab)("PC_CODE").ToString()
                     newRow("Grossamnt") = Convert.ToDouble(labdtls.Rows(lab)("PDN_QTY").ToString()) * Convert.ToDouble(labdtls.Rows(lab)("PDN_RATE").ToString())
                     newRow("discount") = labdtls.Rows(lab)("BMN_DISAMT").ToString()
                     newRow("retamnt") = "0.00"
@@ -616,11 +616,11 @@ Partial Class IP_IPBillEdit
         Dim CoPAmt As Double = 0
         Dim IPLCO_TYPE As String = ""
         With rptLabBillBottom.Controls(rptLabBillBottom.Controls.Count - 1).Controls(0)
-            qty = DirectCast(.FindControl("lblFooterQty"), Label).Text
-            rate = DirectCast(.FindControl("lblFooterRate"), Label).Text
+            qty = DirectCast(.FindControl("txtFooterQty"), TextBox).Text
+            rate = DirectCast(.FindControl("txtFooterRate"), TextBox).Text
             disamth = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
-            disAmnt = DirectCast(.FindControl("lblFooterDisAmnt"), Label).Text
-            CoP = DirectCast(.FindControl("lblFooterCoPercent"), Label).Text
+            disAmnt = DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text
+            CoP = DirectCast(.FindControl("txtFooterCoPercent"), TextBox).Text
 
             disAmnt = rate * qty * disamth / 100
             NetAmnt = (rate * qty) - disAmnt
@@ -635,8 +635,8 @@ Partial Class IP_IPBillEdit
                 End If
             End If
 
-            DirectCast(.FindControl("lblFooterDisAmnt"), Label).Text = disAmnt
-            DirectCast(.FindControl("lblFooterAmount"), Label).Text = NetAmnt
+            DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text = disAmnt
+            DirectCast(.FindControl("txtFooterAmount"), TextBox).Text = NetAmnt
         End With
 
     End Sub
@@ -666,6 +666,7 @@ Partial Class IP_IPBillEdit
             For itms1 As Integer = 0 To rptLabBillBottom.Items.Count - 1
                 Dim billeditsdeatil As New BillEditDto
                 billeditsdeatil.MH_CODE = Session("HoCode")
+                billeditsdeatil.BMC_SLNO = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmcSlNo"), HtmlInputHidden).Value
                 billeditsdeatil.BMN_NETAMT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidNetAmnt"), HtmlInputHidden).Value
                 billeditsdeatil.BMN_DISPER = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmnDisper"), HtmlInputHidden).Value
                 billeditsdeatil.BMN_DISAMT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidDisAmnt"), HtmlInputHidden).Value
