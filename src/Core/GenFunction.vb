@@ -1,6 +1,5 @@
 Imports System.Configuration
 Imports System.IO
-Imports System.Web.Hosting
 Imports System.Web.UI
 
 Public Class GenFunction
@@ -10,10 +9,10 @@ Public Class GenFunction
         ScriptManager.RegisterStartupScript(page, page.GetType(), Guid.NewGuid().ToString("N"), script, True)
     End Sub
 
-    ''' <summary>Appends a time-stamped line to the log file named by the setting LogFile.</summary>
+    ''' <summary>Appends a time-stamped line to the log file named by the setting LogFile (~/ is the application's folder).</summary>
     Public Sub AddToLogFile(ByVal message As String, ByVal source As String, ByVal user As String, ByVal ex As Exception)
         Dim path As String = ConfigurationManager.AppSettings("LogFile")
-        If HostingEnvironment.IsHosted Then path = HostingEnvironment.MapPath(path)
+        If path.StartsWith("~/") Then path = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, path.Substring(2))
         Dim line As String = Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message
         If source <> "" Then line &= " " & source
         If user <> "" Then line &= " " & user
