@@ -12,19 +12,20 @@ export DEBIAN_FRONTEND=noninteractive MONO_IOMAP=all
 packages=(mono-complete mono-fastcgi-server4 nginx-light postgresql)
 dpkg -s "${packages[@]}" >/dev/null 2>&1 || { apt-get update -qq; apt-get install -y -qq "${packages[@]}" >/dev/null; }
 
+"$root/scripts/stop.sh" 2>/dev/null || true
 (cd "$root/site" && npm ci --silent --no-audit --no-fund)
 dotnet build "$root/src/App.vbproj" -nologo -v:q -o "$root/site/bin"
 
 pg_ctlcluster 15 main start 2>/dev/null || true
-psql_as_postgres() { su postgres -c "psql -qX -v ON_ERROR_STOP=1 $*"; }
-psql_as_postgres "-c 'DROP DATABASE IF EXISTS ipbilledit'"
-psql_as_postgres "-c \"DO \\\$\\\$ BEGIN IF NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'ipbilledit') THEN CREATE ROLE ipbilledit LOGIN PASSWORD 'ipbilledit'; END IF; END \\\$\\\$\""
-psql_as_postgres "-c 'CREATE DATABASE ipbilledit OWNER ipbilledit'"
+su postgres -c "psql -qX -v ON_ERROR_STOP=1" <<'SQL'
+DROP DATABASE IF EXISTS ipbilledit WITH (FORCE);
+DO $$ BEGIN IF NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'ipbilledit') THEN CREATE ROLE ipbilledit LOGIN PASSWORD 'ipbilledit'; END IF; END $$;
+CREATE DATABASE ipbilledit OWNER ipbilledit;
+SQL
 data=$root/db/demo.sql; [ "$mode" = test ] && data=$root/tests/data.sql
 PGPASSWORD=ipbilledit psql -qX -v ON_ERROR_STOP=1 -h 127.0.0.1 -U ipbilledit ipbilledit -f "$root/db/schema.sql" -f "$data"
 
 mkdir -p "$run" "$root/site/App_Data"
-"$root/scripts/stop.sh" 2>/dev/null || true
 sed "s|@SITE@|$root/site|g; s|@RUN@|$run|g" "$root/scripts/nginx.conf" > "$run/nginx.conf"
 nohup fastcgi-mono-server4 /applications=/:"$root/site/" /socket=tcp:127.0.0.1:9001 > "$run/fastcgi.log" 2>&1 &
 echo $! > "$run/fastcgi.pid"
