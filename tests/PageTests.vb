@@ -82,8 +82,8 @@ Public Class PageTests
     Public Sub ApplyEditedLine_ReplacesItAndRecomputesTheBill()
         ' Discount 20 % on 2 x 200, as the footer's script computes it: 80 off, net 320, co-pay 10 % of net.
         Dim page As PageSession = EditFirstLine("1")
-        page.Click(page.FormName("imgAdd", 0), FooterName(page, "txtFooterDis"), "20", FooterName(page, "txtFooterDisAmnt"), "80.00",
-                   FooterName(page, "txtFooterAmount"), "320.00", FooterName(page, "txtFooterCoPaymnt"), "32.00")
+        page.Click(page.FormName("imgAdd", 0), page.FormName("txtFooterDis", 0), "20", page.FormName("txtFooterDisAmnt", 0), "80.00",
+                   page.FormName("txtFooterAmount", 0), "320.00", page.FormName("txtFooterCoPaymnt", 0), "32.00")
         Assert.Equal({"80"}, page.Texts("lbBotDisAmnt"))
         Assert.Equal({"0.00", "80"}, page.Texts("lbDisAmnt"))
         Assert.Equal({"300.00", "320"}, page.Texts("lbNetAmnt"))
@@ -96,15 +96,15 @@ Public Class PageTests
     <Fact>
     Public Sub RecomputeFooterLine_FromQtyRateAndDiscount()
         Dim page As PageSession = EditFirstLine("1")
-        page.Post(FooterName(page, "txtFooterDis"), "20", "btLabBottomRate", "Button")
+        page.Post(page.FormName("txtFooterDis", 0), "20", "btLabBottomRate", "Button")
         Assert.Equal({"80", "320"}, {page.Value("txtFooterDisAmnt"), page.Value("txtFooterAmount")})
     End Sub
 
     <Fact>
     Public Sub SaveLabBills_UpdatesOnlyTheEditedBillsLines()
         Dim page As PageSession = EditFirstLine("4")
-        page.Click(page.FormName("imgAdd", 0), FooterName(page, "txtFooterDis"), "10", FooterName(page, "txtFooterDisAmnt"), "10.00",
-                   FooterName(page, "txtFooterAmount"), "90.00", FooterName(page, "txtFooterCoPaymnt"), "10.00")
+        page.Click(page.FormName("imgAdd", 0), page.FormName("txtFooterDis", 0), "10", page.FormName("txtFooterDisAmnt", 0), "10.00",
+                   page.FormName("txtFooterAmount", 0), "90.00", page.FormName("txtFooterCoPaymnt", 0), "10.00")
         page.Post("btnLabSave", "Save")
         Assert.Contains("ShowError('Info','Data updated successfully')", page.Html)
         Dim bills As New billEditBLL()
@@ -142,9 +142,5 @@ Public Class PageTests
     Private Shared Function EditFirstLine(ByVal patient As String) As PageSession
         Dim page As PageSession = New PageSession().Find(patient).Post("btLabBill", "Button")
         Return page.Click(page.FormName("imgEdit", 0))
-    End Function
-
-    Private Shared Function FooterName(ByVal page As PageSession, ByVal box As String) As String
-        Return page.FormName(box, 0)
     End Function
 End Class
