@@ -23,12 +23,12 @@ Partial Class IP_IPBillEdit
     Dim Newdt As New DataTable
     Dim LabDt As New DataTable
     Dim ipparamDT As New DataTable
-    Public Shared decimalcount As Integer
+    Public decimalcount As Integer
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         _genFunc.RunScript(Me, "setPageNation();", True)
         _genFunc.RunScript(Me, "DrawPicker();", True)
-        txtupto.Value = (New IPAdmissionBLL).GetIpParamDate(Session("HoCode")) & " " & TimeOfDay.ToString("h:mm:ss tt")
+        If txtupto.Value = "" Then txtupto.Value = (New IPAdmissionBLL).GetIpParamDate(Session("HoCode")) & " " & TimeOfDay.ToString("h:mm:ss tt")
         txtdate.Value = Date.Today.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
         ipparamDT = objdisbil.GET_IPPARAMDATA(Session("HoCode").ToString())
         decimalcount = IIf(ipparamDT.Rows.Count > 0, ipparamDT.Rows(0)("IPN_NETDECROUND").ToString(), 2)
@@ -359,7 +359,7 @@ Partial Class IP_IPBillEdit
             _genFunc.RunScript(Me, "$('#SummaryDiv').height($(window).height() - 80);", False)
             _genFunc.RunScript(Me, "setPageNation();", False)
         Catch ex As Exception
-
+            _genFunc.RunScript(Me, "ShowError('Warning','Cannot load the bill');", False)
             _genFunc.AddToLogFile("IPBillEdit.aspx.vb; Method Name : " & System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception Name: " & ex.Message & " Exception Source : " & ex.Source, "", "", Nothing)
         End Try
     End Sub
@@ -482,7 +482,7 @@ Partial Class IP_IPBillEdit
                     r("RPN_COPAYMENT") = DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value
                     r("rpc_scheme") = DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
 
-                    If Iamt <> hdSelectedSlNo.Value Then
+                    If Iamt <> Val(hdSelectedSlNo.Value) Then
                         If DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "Y" Then
                             copamnt = copamnt + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value)
                         ElseIf DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "N" Then
@@ -509,9 +509,9 @@ Partial Class IP_IPBillEdit
                 r("pdn_rate") = DirectCast(.FindControl("txtFooterRate"), TextBox).Text
                 r("BMN_DISPER") = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
                 r("bmn_disamt") = Convert.ToDouble(Val(DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text.Trim))
-                r("BMN_NETAMT") = DirectCast(.FindControl("txtFooterAmount"), TextBox).Text
+                r("BMN_NETAMT") = Convert.ToDouble(Val(DirectCast(.FindControl("txtFooterAmount"), TextBox).Text.Trim))
                 r("RPN_COPAYMENTPER") = DirectCast(.FindControl("txtFooterCoPercent"), TextBox).Text
-                r("RPN_COPAYMENT") = DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text
+                r("RPN_COPAYMENT") = Convert.ToDouble(Val(DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text.Trim))
                 r("rpc_scheme") = DirectCast(.FindControl("HidFooterScheme"), HtmlInputHidden).Value
                 If Not Editcnt = 1 Then
                     bottomDt.Rows.Add(r)
@@ -637,6 +637,7 @@ Partial Class IP_IPBillEdit
 
             DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text = disAmnt
             DirectCast(.FindControl("txtFooterAmount"), TextBox).Text = NetAmnt
+            DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text = CoPAmt
         End With
 
     End Sub
@@ -664,6 +665,7 @@ Partial Class IP_IPBillEdit
             APC_BEFORE = _billEditBll.GetBillAmount(DirectCast(rptLabBills.Items(itms).FindControl("hdLabBmcSlno"), HtmlInputHidden).Value)
             billedit.APC_BEFORE = APC_BEFORE
             For itms1 As Integer = 0 To rptLabBillBottom.Items.Count - 1
+                If DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmcSlNo"), HtmlInputHidden).Value <> billedit.BMC_SLNO Then Continue For
                 Dim billeditsdeatil As New BillEditDto
                 billeditsdeatil.MH_CODE = Session("HoCode")
                 billeditsdeatil.BMC_SLNO = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmcSlNo"), HtmlInputHidden).Value
@@ -816,6 +818,7 @@ Partial Class IP_IPBillEdit
             End If
         Catch ex As Exception
             _genFunc.RunScript(Me, "$('#divPatientBillSerach').css('display', 'none');", True)
+            _genFunc.RunScript(Me, "ShowError('Warning','Cannot load the room rent');", False)
             _genFunc.AddToLogFile("IPBillEdit.aspx.vb; Method Name : " & System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception Name: " & ex.Message & " Exception Source : " & ex.Source, "", "", Nothing)
         End Try
     End Sub

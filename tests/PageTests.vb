@@ -29,6 +29,11 @@ Public Class PageTests
         ' Non-insured (scheme N) against insured totals, advances and what the patient pays.
         Assert.Equal({"6270", "530", "530", "5740", "1500", "-970"},
                      {page.Value("txtnetamnt"), page.Value("txtnoninsured"), page.Value("txtgrossamnt"), page.Value("txtcreamnt"), page.Value("txtadvcol"), page.Value("txtpatpay")})
+        ' An up-to time typed before the search holds: yesterday 7 AM leaves out yesterday's pharmacy and lab bills.
+        Dim upto As String = Date.Today.AddDays(-1).ToString("dd/MM/yyyy") & " 7:00:00 AM"
+        page = New PageSession().Post("txtPatientID", "1", "txtupto", upto, "btnPatientSearch", "Button")
+        Assert.Equal(upto, page.Value("txtupto"))
+        Assert.Equal({"500", "300"}, page.Values("tblnetamnt").Skip(5).Take(2))
     End Sub
 
     <Fact>
@@ -91,13 +96,16 @@ Public Class PageTests
         Assert.Equal({"180.00", "288"}, page.Texts("lbCredit"))
         Assert.Equal({"700", "80", "620", "52", "152", "468"},
                      {page.Text("FootGrAmt"), page.Text("FootrDiscount"), page.Text("FootrNetAmnt"), page.Text("FootrCoPay"), page.Text("FootrPatientPay"), page.Text("FootrCredit")})
+        ' OK with no line edited first adds the footer's line.
+        page = New PageSession().Find("1").Post("btLabBill", "Button")
+        Assert.Equal(2, page.Click(page.FormName("imgAdd", 0)).Texts("lbBotDesc").Length)
     End Sub
 
     <Fact>
     Public Sub RecomputeFooterLine_FromQtyRateAndDiscount()
         Dim page As PageSession = EditFirstLine("1")
         page.Post(page.FormName("txtFooterDis", 0), "20", "btLabBottomRate", "Button")
-        Assert.Equal({"80", "320"}, {page.Value("txtFooterDisAmnt"), page.Value("txtFooterAmount")})
+        Assert.Equal({"80", "320", "32"}, {page.Value("txtFooterDisAmnt"), page.Value("txtFooterAmount"), page.Value("txtFooterCoPaymnt")})
     End Sub
 
     <Fact>
