@@ -44,7 +44,7 @@ Partial Class IP_IPBillEdit
 
     Protected Sub btnPatientSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPatientSearch.Click
         Dim dt As New DataTable
-        Dim positiveamt As Double = 0
+        Dim TotCrAmnt As Double = 0
         Try
             ptno = txtPatientID.Value.ToString()
             ptno = (New PatientBLL).PatientNumberConvert(ptno.Trim)
@@ -229,9 +229,9 @@ Partial Class IP_IPBillEdit
                         newRow("Slno") = Slno
                         newRow("Category") = dtRmRentDetl.Rows(RmRentDetl)("PCC_DESC").ToString()
                         newRow("CategoryCode") = dtRmRentDetl.Rows(RmRentDetl)("PC_CODE").ToString()
-                        Dim dintAmt As Double = Convert.ToDouble(dtRmRentDetl.Rows(RmRentDetl)("RDN_AMOUNT"))
-                        Dim dintDays As Double = RmRentObj.GetPatientRommRentDays(dtRmRentDetl.Rows(RmRentDetl)("RM_SLNO").ToString, dtRmRentDetl.Rows(RmRentDetl)("RMC_OCCUPBY").ToString, hdIpno.Value, Session("HoCode").ToString)
-                        Dim dblRentGrss As Double = Convert.ToDouble(dintAmt) * Convert.ToDouble(dintDays)
+                        Dim dblRentAmt As Double = Convert.ToDouble(dtRmRentDetl.Rows(RmRentDetl)("RDN_AMOUNT"))
+                        Dim dblRentDays As Double = RmRentObj.GetPatientRommRentDays(dtRmRentDetl.Rows(RmRentDetl)("RM_SLNO").ToString, dtRmRentDetl.Rows(RmRentDetl)("RMC_OCCUPBY").ToString, hdIpno.Value, Session("HoCode").ToString)
+                        Dim dblRentGrss As Double = dblRentAmt * dblRentDays
                         newRow("Grossamnt") = dblRentGrss
                         newRow("discount") = dtRmRentDetl.Rows(RmRentDetl)("disamt").ToString()
                         newRow("retamnt") = "0.00"
@@ -270,7 +270,7 @@ Partial Class IP_IPBillEdit
 
                 'The first bool type parameter is for distinct values. Set it to true. And the string[] is the columnslist.
                 Dim distinctDataTable As DataTable = distinctDataTableView.ToTable(True, New String() {"CategoryCode"})
-                Dim TotCrAmnt As Decimal = Nothing
+                Dim TotNonInsAmnt As Decimal = Nothing
                 For i As Integer = 0 To distinctDataTable.Rows.Count - 1
 
                     Dim GrsAmnt As Decimal = Nothing
@@ -290,10 +290,9 @@ Partial Class IP_IPBillEdit
                             Grname = dt.Rows(j)("Category").ToString()
 
                             If dt.Rows(j)("rpcscheme").ToString() = "N" Then
-                                TotCrAmnt = TotCrAmnt + Convert.ToDecimal(dt.Rows(j)("netamnt").ToString())
+                                TotNonInsAmnt = TotNonInsAmnt + Convert.ToDecimal(dt.Rows(j)("netamnt").ToString())
                             Else
-                                TotCrAmnt = TotCrAmnt + 0
-                                positiveamt += Convert.ToDecimal(dt.Rows(j)("netamnt").ToString())
+                                TotCrAmnt += Convert.ToDecimal(dt.Rows(j)("netamnt").ToString())
                             End If
                             Grcode = dt.Rows(j)("CategoryCode").ToString()
                         End If
@@ -345,16 +344,15 @@ Partial Class IP_IPBillEdit
                 End With
 
                 txtnetamnt.Value = FootNetAmnt
-                txtnoninsured.Value = TotCrAmnt
+                txtnoninsured.Value = TotNonInsAmnt
                 txtadvcol.Value = advamnt
 
                 Dim tot As Double = 0
-                Dim tot1 As Double = 0
-                tot = TotCrAmnt
+                tot = TotNonInsAmnt
                 txtgrossamnt.Value = tot
                 txtgrossamnt2.Value = tot
                 txtpatpay.Value = Math.Round(tot - Convert.ToDecimal(IIf(txtadvcol.Value = "", "0", txtadvcol.Value)), decimalcount)
-                txtcreamnt.Value = positiveamt
+                txtcreamnt.Value = TotCrAmnt
             End If
             _genFunc.RunScript(Me, "$('#SummaryDiv').height($(window).height() - 80);", False)
             _genFunc.RunScript(Me, "setPageNation();", False)
