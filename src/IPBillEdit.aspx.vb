@@ -738,23 +738,20 @@ Partial Class IP_IPBillEdit
     End Sub
     Private Sub GetRoomRentDetails(ByVal ipno As String)
         Try
-            Dim dt As New DataTable
             Dim dtdata As New DataTable
-            Dim RentDt As New DataTable
             Dim dr As DataRow
             Dim l_objRent As New ApproximateBLL
 
             Dim RM_SLNO As String = ""
             Dim OCC_BY As String = ""
             Dim dtDet As Date
-            Dim RmRent, dec_days, Dis, NetAmt As Decimal
-            Dim dtrentdetl As DataTable = New DataTable()
+            Dim RmRent, dec_days As Decimal
+            Dim dtrentdetl As DataTable
 
             Dim DisAmnt As Decimal
             Dim dtRmRentDays As DataTable = l_objRent.GetPatientRommRentDetailBilEdit(RM_SLNO, OCC_BY, ipno, Session("HoCode").ToString, dtDet)
-            Dim RetAmnt As Decimal
             If dtRmRentDays.Rows.Count > 0 Then
-                Dim Out_Tgross, Out_Tdisamt, Out_Tnetamt As Decimal
+                Dim Out_Tgross, Out_Tdisamt As Decimal
                 dtdata.Columns.Add("Slno")
                 dtdata.Columns.Add("rm_slno")
                 dtdata.Columns.Add("BDC_NO")
@@ -764,22 +761,17 @@ Partial Class IP_IPBillEdit
                 dtdata.Columns.Add("PATIENTTYPE")
                 dtdata.Columns.Add("Rent")
                 dtdata.Columns.Add("Days")
-                Dim OUT_GROSS As Decimal
-                Dim OUT_DISAMT As Decimal
-                Dim RmRent1, Discount1 As Decimal
                 Dim dv As DataView
 
                 For l As Integer = 0 To dtRmRentDays.Rows.Count - 1
                     DisAmnt = 0.0
-                    RetAmnt = 0.0
-                    RmRent1 = 0.0
                     Dim dtOccupby As DataTable = l_objRent.GetCategoryForRoomRent(ipno, Session("HoCode").ToString, "'" & dtRmRentDays.Rows(l)("RM_SLNO").ToString & "'")
                     If dtOccupby.Rows.Count > 0 Then
-                        OUT_GROSS = l_objRent.GetPatientRommRentAmount(dtOccupby.Rows(0)("RM_SLNO").ToString, dtOccupby.Rows(0)("RMC_OCCUPBY").ToString, ipno, Session("HoCode").ToString)
-                        OUT_DISAMT = l_objRent.GetPatientRommRentDays(dtOccupby.Rows(0)("RM_SLNO").ToString, dtOccupby.Rows(0)("RMC_OCCUPBY").ToString, ipno, Session("HoCode").ToString)
+                        RmRent = l_objRent.GetPatientRommRentAmount(dtOccupby.Rows(0)("RM_SLNO").ToString, dtOccupby.Rows(0)("RMC_OCCUPBY").ToString, ipno, Session("HoCode").ToString)
+                        dec_days = l_objRent.GetPatientRommRentDays(dtOccupby.Rows(0)("RM_SLNO").ToString, dtOccupby.Rows(0)("RMC_OCCUPBY").ToString, ipno, Session("HoCode").ToString)
                     Else
-                        OUT_GROSS = 0.0
-                        OUT_DISAMT = 0.0
+                        RmRent = 0.0
+                        dec_days = 0.0
                     End If
 
                     dr = dtdata.NewRow()
@@ -793,15 +785,14 @@ Partial Class IP_IPBillEdit
                     dtrentdetl = l_objRent.GetRMDiscount(dtRmRentDays.Rows(l)("RM_SLNO").ToString, ipno)
                     If dtrentdetl.Rows.Count > 0 Then
                         For g As Integer = 0 To dtrentdetl.Rows.Count - 1
-                            DisAmnt = DisAmnt + (OUT_GROSS * Convert.ToDecimal(dtrentdetl.Rows(g)("rdn_discountper").ToString())) / 100
+                            DisAmnt = DisAmnt + (RmRent * Convert.ToDecimal(dtrentdetl.Rows(g)("rdn_discountper").ToString())) / 100
 
                         Next
                     End If
 
-                    Discount1 = CDec(OUT_GROSS.ToString().Trim())
-                    dr("Rent") = Discount1.ToString().Trim()
-                    dr("Days") = OUT_DISAMT.ToString().Trim()
-                    Out_Tgross = Out_Tgross + (Discount1)
+                    dr("Rent") = RmRent.ToString()
+                    dr("Days") = dec_days.ToString()
+                    Out_Tgross = Out_Tgross + RmRent
                     Out_Tdisamt = Out_Tdisamt + (DisAmnt)
 
                     dtdata.Rows.Add(dr)
@@ -821,9 +812,8 @@ Partial Class IP_IPBillEdit
         End Try
     End Sub
     Protected Sub btRoomRentDetl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btRoomRentDetl.Click
-        Dim dtrentdetl As DataTable = New DataTable()
+        Dim dtrentdetl As DataTable
         Dim l_objRent As New ApproximateBLL
-        Dim dtRmRentDays As DataTable = New DataTable()
         Dim rmSlno As String = hdRmcSlno.Value
         Dim ipno1 As String = _billEditBll.findIpno(hdPtno.Value)
 
@@ -849,14 +839,14 @@ Partial Class IP_IPBillEdit
     End Sub
     Protected Sub rptRmRentDetl_ItemDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.RepeaterItemEventArgs) Handles rptRmRentDetl.ItemDataBound
         If e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem Then
-            Dim gross As Double = DirectCast(e.Item.FindControl("txtRate"), HtmlInputText).Value
+            Dim rate As Double = DirectCast(e.Item.FindControl("txtRate"), HtmlInputText).Value
             Dim days As Double = DirectCast(e.Item.FindControl("hdDaysHr"), HtmlInputHidden).Value
             Dim dis As Double = Convert.ToDouble(DirectCast(e.Item.FindControl("txtDisAmnt"), HtmlInputText).Value)
 
-            Dim TotAmnt As Double = Convert.ToDouble(gross) * Convert.ToDouble(days)
-            Dim NetAmnt As Double = Convert.ToDouble(TotAmnt) - Convert.ToDouble(dis)
+            Dim gross As Double = rate * days
+            Dim NetAmnt As Double = gross - dis
 
-            DirectCast(e.Item.FindControl("txtGross"), HtmlInputText).Value = TotAmnt
+            DirectCast(e.Item.FindControl("txtGross"), HtmlInputText).Value = gross
             DirectCast(e.Item.FindControl("txtNetAmnt"), HtmlInputText).Value = NetAmnt
 
         End If
