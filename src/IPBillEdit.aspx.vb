@@ -376,16 +376,7 @@ Partial Class IP_IPBillEdit
         _genFunc.RunScript(Me, "setPageNation3();", False)
     End Sub
     Protected Sub btLabBill_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btLabBill.Click
-        Dim DmcSlNoDetl As String = ""
         Dim BmcSlno As String = ""
-        Dim bindBmcSlno As String = ""
-        Dim GrossAmnt As Double = Nothing
-        Dim DisAmnt As Double = Nothing
-        Dim CoAmnt As Double = Nothing
-        Dim PatPayAmnt As Double = Nothing
-        Dim NetAmnt As Double = Nothing
-        Dim CrAmnt As Double = Nothing
-        Dim Refund As Double = Nothing
 
         dt = _billEditBll.GetBillEditLabData(hdIpno.Value, hdUpToDate.Value, "")
         If dt.Rows.Count > 0 Then
@@ -395,15 +386,9 @@ Partial Class IP_IPBillEdit
 
         If LabDt.Rows.Count > 0 Then
 
-            Dim distinctDataTableView As DataView = dt.DefaultView
-            'The first bool type parameter is for distinct values. Set it to true. And the string[] is the columnslist.
-            Dim distinctDataTable As DataTable = distinctDataTableView.ToTable(True, New String() {"BM_NO"})
-
-
             rptLabBills.DataSource = LabDt
             rptLabBills.DataBind()
 
-            Dim gamt As String = LabDt.Compute("sum(BMN_GROAMT)", "")
             With rptLabBills.Controls(0).Controls(0)
                 DirectCast(.FindControl("FootGrAmt"), Label).Text = LabDt.Compute("sum(BMN_GROAMT)", "")
                 DirectCast(.FindControl("FootrDiscount"), Label).Text = LabDt.Compute("sum(BMN_DISAMT)", "")
@@ -429,16 +414,14 @@ Partial Class IP_IPBillEdit
 
     End Sub
     Protected Sub btLabBillDetl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btLabBillDetl.Click
-        Dim detlDt As New DataTable
-        detlDt = _billEditBll.GetBillEditLabDetlData(hdBmcSlNo.Value)
+        Dim detlDt As DataTable = _billEditBll.GetBillEditLabDetlData(hdBmcSlNo.Value)
         rptLabBillBottom.DataSource = detlDt
         rptLabBillBottom.DataBind()
         _genFunc.RunScript(Me, "setPageNation1();", False)
     End Sub
     Protected Sub rptLabBillBottom_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles rptLabBillBottom.ItemCommand
         Dim bottomDt As New DataTable
-        Dim Iamt As Integer = 0
-        Dim index As Integer = 0
+        Dim lineSlno As Integer = 0
         Dim Editcnt As Integer = 0
         Dim copamnt As Double = Nothing
         Dim gamt As Double = Nothing
@@ -467,8 +450,8 @@ Partial Class IP_IPBillEdit
             With rptLabBillBottom
                 For i As Integer = 0 To rptLabBillBottom.Items.Count - 1
                     r = bottomDt.NewRow
-                    Iamt = Iamt + 1
-                    r("Slno") = Iamt
+                    lineSlno = lineSlno + 1
+                    r("Slno") = lineSlno
                     r("bmc_slno") = DirectCast(.Items(i).FindControl("hidBmcSlNo"), HtmlInputHidden).Value
                     r("pdc_desc") = DirectCast(.Items(i).FindControl("hidPdcDesc"), HtmlInputHidden).Value
                     r("pdn_qty") = DirectCast(.Items(i).FindControl("hidPdnQty"), HtmlInputHidden).Value
@@ -480,7 +463,7 @@ Partial Class IP_IPBillEdit
                     r("RPN_COPAYMENT") = DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value
                     r("rpc_scheme") = DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
 
-                    If Iamt <> Val(hdSelectedSlNo.Value) Then
+                    If lineSlno <> Val(hdSelectedSlNo.Value) Then
                         If DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "Y" Then
                             copamnt = copamnt + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value)
                         ElseIf DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "N" Then
@@ -493,13 +476,13 @@ Partial Class IP_IPBillEdit
             End With
             With rptLabBillBottom.Controls(rptLabBillBottom.Controls.Count - 1).Controls(0)
                 r = bottomDt.NewRow
-                Iamt = Iamt + 1
+                lineSlno = lineSlno + 1
 
                 If Not bottomDt.Select("Slno='" & DirectCast(.FindControl("hidFootSlNo"), HtmlInputHidden).Value & "'").Count = 0 And HidRptLabBottomEdit.Value = "E" Then
                     r = bottomDt.Select("Slno='" & DirectCast(.FindControl("hidFootSlNo"), HtmlInputHidden).Value & "'").FirstOrDefault
                     Editcnt = 1
                 Else
-                    r("Slno") = Iamt
+                    r("Slno") = lineSlno
                 End If
                 r("bmc_slno") = DirectCast(.FindControl("hidFootBmcSlno"), HtmlInputHidden).Value
                 r("pdc_desc") = DirectCast(.FindControl("lblFooterDesc"), Label).Text
@@ -536,8 +519,7 @@ Partial Class IP_IPBillEdit
                         DirectCast(.Items(i).FindControl("lbNetAmnt"), Label).Text = sumAmnt
                         DirectCast(.Items(i).FindControl("lbTotCopayment"), Label).Text = sumcoPaymnt
                         DirectCast(.Items(i).FindControl("lbPtPayable"), Label).Text = copamnt
-                        Dim credit1 As Double = sumAmnt - copamnt
-                        DirectCast(.Items(i).FindControl("lbCredit"), Label).Text = credit1
+                        DirectCast(.Items(i).FindControl("lbCredit"), Label).Text = sumAmnt - copamnt
                     End If
                     gamt = gamt + Convert.ToDouble(DirectCast(.Items(i).FindControl("lbGroAmnt"), Label).Text)
                     disamt = disamt + Convert.ToDouble(DirectCast(.Items(i).FindControl("lbDisAmnt"), Label).Text)
@@ -604,7 +586,7 @@ Partial Class IP_IPBillEdit
         _genFunc.RunScript(Me, "setPageNation1();", False)
     End Sub
     Protected Sub btLabBottomRate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btLabBottomRate.Click
-        Dim disamth As Double = 0
+        Dim disPer As Double = 0
         Dim disAmnt As Double = 0
         Dim rate As Double = 0
         Dim qty As Double = 0
@@ -616,11 +598,11 @@ Partial Class IP_IPBillEdit
         With rptLabBillBottom.Controls(rptLabBillBottom.Controls.Count - 1).Controls(0)
             qty = DirectCast(.FindControl("txtFooterQty"), TextBox).Text
             rate = DirectCast(.FindControl("txtFooterRate"), TextBox).Text
-            disamth = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
+            disPer = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
             disAmnt = DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text
             CoP = DirectCast(.FindControl("txtFooterCoPercent"), TextBox).Text
 
-            disAmnt = rate * qty * disamth / 100
+            disAmnt = rate * qty * disPer / 100
             NetAmnt = (rate * qty) - disAmnt
             GrossAmnt = rate * qty
 
@@ -643,11 +625,10 @@ Partial Class IP_IPBillEdit
 
         Dim applog As New ApplogDto
         Dim billedits As New List(Of BillEditDto)
-        Dim billeditsdeatils As List(Of BillEditDto)
-        Dim APC_BEFORE As String
+        Dim billeditdetails As List(Of BillEditDto)
         For itms As Integer = 0 To rptLabBills.Items.Count - 1
             Dim billedit As New BillEditDto
-            billeditsdeatils = New List(Of BillEditDto)
+            billeditdetails = New List(Of BillEditDto)
             billedit.BMN_GROAMT = DirectCast(rptLabBills.Items(itms).FindControl("lbGroAmnt"), Label).Text
             billedit.BMN_NETAMT = DirectCast(rptLabBills.Items(itms).FindControl("lbNetAmnt"), Label).Text
             billedit.BMN_DISAMT = DirectCast(rptLabBills.Items(itms).FindControl("lbDisAmnt"), Label).Text
@@ -660,20 +641,19 @@ Partial Class IP_IPBillEdit
             billedit.Pt_no = hdPtno.Value
             billedit.MH_CODE = Session("HoCode").ToString
             billedit.UserCode = Session("UserCode").ToString
-            APC_BEFORE = _billEditBll.GetBillAmount(DirectCast(rptLabBills.Items(itms).FindControl("hdLabBmcSlno"), HtmlInputHidden).Value)
-            billedit.APC_BEFORE = APC_BEFORE
+            billedit.APC_BEFORE = _billEditBll.GetBillAmount(DirectCast(rptLabBills.Items(itms).FindControl("hdLabBmcSlno"), HtmlInputHidden).Value)
             For itms1 As Integer = 0 To rptLabBillBottom.Items.Count - 1
                 If DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmcSlNo"), HtmlInputHidden).Value <> billedit.BMC_SLNO Then Continue For
-                Dim billeditsdeatil As New BillEditDto
-                billeditsdeatil.MH_CODE = Session("HoCode")
-                billeditsdeatil.BMC_SLNO = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmcSlNo"), HtmlInputHidden).Value
-                billeditsdeatil.BMN_NETAMT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidNetAmnt"), HtmlInputHidden).Value
-                billeditsdeatil.BMN_DISPER = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmnDisper"), HtmlInputHidden).Value
-                billeditsdeatil.BMN_DISAMT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidDisAmnt"), HtmlInputHidden).Value
-                billeditsdeatil.RPN_COPAYMENT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidCoPayment"), HtmlInputHidden).Value
-                billeditsdeatils.Add(billeditsdeatil)
+                Dim billeditdetail As New BillEditDto
+                billeditdetail.MH_CODE = Session("HoCode")
+                billeditdetail.BMC_SLNO = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmcSlNo"), HtmlInputHidden).Value
+                billeditdetail.BMN_NETAMT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidNetAmnt"), HtmlInputHidden).Value
+                billeditdetail.BMN_DISPER = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidBmnDisper"), HtmlInputHidden).Value
+                billeditdetail.BMN_DISAMT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidDisAmnt"), HtmlInputHidden).Value
+                billeditdetail.RPN_COPAYMENT = DirectCast(rptLabBillBottom.Items(itms1).FindControl("hidCoPayment"), HtmlInputHidden).Value
+                billeditdetails.Add(billeditdetail)
             Next
-            billedit.billEditDtoList = billeditsdeatils
+            billedit.billEditDtoList = billeditdetails
             billedits.Add(billedit)
         Next
         If _billEditBll.SaveBillEditLabBill(applog, billedits) Then
