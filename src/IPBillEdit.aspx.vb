@@ -362,10 +362,9 @@ Partial Class IP_IPBillEdit
         End Try
     End Sub
     Protected Sub btnAdvance_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdvance.Click
-        Dim EDT As New DataTable
-        EDT = _billEditBll.GetBillEditAdvanceData(hdIpno.Value)
-        If EDT.Rows.Count > 0 Then
-            rptAdvance.DataSource = EDT
+        Dim advanceDt As DataTable = _billEditBll.GetBillEditAdvanceData(hdIpno.Value)
+        If advanceDt.Rows.Count > 0 Then
+            rptAdvance.DataSource = advanceDt
             rptAdvance.DataBind()
             _genFunc.RunScript(Me, "$('#Advdialog').dialog('open');", False)
         Else
@@ -666,16 +665,16 @@ Partial Class IP_IPBillEdit
 
     End Sub
     Protected Sub btPharmBill_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btPharmBill.Click
-        Dim pharmDt As New DataTable
+        Dim pharmDt As DataTable
         Dim NonIns_CESS As Decimal = Nothing
         Dim NonIns_Tax As Decimal = Nothing
-        Dim Ins_CESS As Decimal = Nothing
-        Dim Net_CESS As Decimal = Nothing
-        Dim Net_TAX As Decimal = Nothing
+        Dim Ins_Tax As Decimal = Nothing
+        Dim NonIns_NetCess As Decimal = Nothing
+        Dim Ins_NetTax As Decimal = Nothing
         Dim TAX_RET As Decimal = Nothing
         Dim CESS_RET As Decimal = Nothing
-        Dim Net_CESS_RET As Decimal = Nothing
-        Dim Net_TAX_RET As Decimal = Nothing
+        Dim Ins_NetCess As Decimal = Nothing
+        Dim NonIns_NetTax As Decimal = Nothing
         Dim In_TAX_RET As Decimal = Nothing
         Dim IN_CESS_RET As Decimal = Nothing
         Dim IN_CESS As Decimal = Nothing
@@ -684,18 +683,18 @@ Partial Class IP_IPBillEdit
             For G As Integer = 0 To pharmDt.Rows.Count - 1
                 NonIns_CESS = NonIns_CESS + Convert.ToDecimal(pharmDt.Rows(G)("NONINSCESS").ToString())
                 NonIns_Tax = NonIns_Tax + Convert.ToDecimal(pharmDt.Rows(G)("NONINSTAX").ToString())
-                Ins_CESS = Ins_CESS + Convert.ToDecimal(pharmDt.Rows(G)("INSTAX").ToString())
+                Ins_Tax = Ins_Tax + Convert.ToDecimal(pharmDt.Rows(G)("INSTAX").ToString())
                 IN_CESS = IN_CESS + Convert.ToDecimal(pharmDt.Rows(G)("INSCESS").ToString())
                 TAX_RET = TAX_RET + Convert.ToDecimal(IIf(IsDBNull(pharmDt.Rows(G)("NONINSTAXRET").ToString()), "0", IIf(pharmDt.Rows(G)("NONINSTAXRET").ToString() = "", "0", pharmDt.Rows(G)("NONINSTAXRET").ToString())))
                 CESS_RET = CESS_RET + Convert.ToDecimal(IIf(IsDBNull(pharmDt.Rows(G)("NONINSCESSRET").ToString()), "0", IIf(pharmDt.Rows(G)("NONINSCESSRET").ToString() = "", "0", pharmDt.Rows(G)("NONINSCESSRET").ToString())))
                 In_TAX_RET = In_TAX_RET + Convert.ToDecimal(IIf(IsDBNull(pharmDt.Rows(G)("INSTAXRET").ToString()), "0", IIf(pharmDt.Rows(G)("INSTAXRET").ToString() = "", "0", pharmDt.Rows(G)("INSTAXRET").ToString())))
                 IN_CESS_RET = IN_CESS_RET + Convert.ToDecimal(IIf(IsDBNull(pharmDt.Rows(G)("INSCESSRET").ToString()), "0", IIf(pharmDt.Rows(G)("INSCESSRET").ToString() = "", "0", pharmDt.Rows(G)("INSCESSRET").ToString())))
             Next
-            Net_CESS = NonIns_CESS - CESS_RET
-            Net_TAX = Ins_CESS - In_TAX_RET
-            Net_TAX_RET = NonIns_Tax - TAX_RET
-            Net_CESS_RET = IN_CESS - IN_CESS_RET
-            txtvatcess.Value = Net_CESS + Net_TAX_RET
+            NonIns_NetCess = NonIns_CESS - CESS_RET
+            Ins_NetTax = Ins_Tax - In_TAX_RET
+            NonIns_NetTax = NonIns_Tax - TAX_RET
+            Ins_NetCess = IN_CESS - IN_CESS_RET
+            txtvatcess.Value = NonIns_NetCess + NonIns_NetTax
             rptpharm.DataSource = pharmDt
             rptpharm.DataBind()
             _genFunc.RunScript(Me, "$('#PBdialog').dialog('open');", False)
