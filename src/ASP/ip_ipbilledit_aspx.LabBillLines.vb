@@ -30,15 +30,13 @@ Namespace ASP
         ''' </summary>
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control93() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ' Ties the control to this page, so its template-relative resolution uses the page.
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hidNetAmnt"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control93
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control93(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -52,14 +50,12 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control94() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hidCoPaymentPer"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control94
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control94(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -73,14 +69,12 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control95() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hidCoPayment"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control95
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control95(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -92,14 +86,12 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control96() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hidScheme"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control96
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control96(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -112,7 +104,6 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control97() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ' The stylesheet skin is applied before the ID and other properties are set, so the
@@ -120,8 +111,7 @@ Namespace ASP
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotDesc"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control97
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control97(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -133,14 +123,12 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control98() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotQty"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control98
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control98(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -153,7 +141,6 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control99() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -163,8 +150,7 @@ Namespace ASP
             ' matches it.
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "FootRate")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control99
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control99(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -177,15 +163,13 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control100() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotDisPer"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "FootDisper")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control100
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control100(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -199,15 +183,13 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control101() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotDisAmnt"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "FootDisAmnt")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control101
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control101(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -221,15 +203,13 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control102() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotNetAmnt"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "FootNetAmnt")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control102
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control102(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -242,15 +222,13 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control103() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotCoPayPer"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "FootCoPayPer")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control103
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control103(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -263,15 +241,13 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control104() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lbBotCoPay"
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "FootCopay")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control104
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control104(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -284,14 +260,12 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control105() As CheckBox
-            Dim result As CheckBox
             Dim ctrl As New CheckBox()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "cbInsured"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control105
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control105(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -306,20 +280,17 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control106() As CheckBox
-            Dim result As CheckBox
             Dim ctrl As New CheckBox()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ' No DataBinding handler is attached, so Checked is not set from the row data. The box
             ' starts unchecked whenever the item is created.
             ctrl.ID = "cbPackage"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control107() As ImageButton
-            Dim result As ImageButton
             Dim ctrl As New ImageButton()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -336,8 +307,7 @@ Namespace ASP
             ' The ToolTip text also appears to users as the hover hint.
             ctrl.ToolTip = "EditItem"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control107
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control107(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -352,7 +322,6 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control108() As ImageButton
-            Dim result As ImageButton
             Dim ctrl As New ImageButton()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -365,8 +334,7 @@ Namespace ASP
             ctrl.ID = "imgDelete"
             ctrl.ToolTip = "Delete Item"
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control108
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         Public Sub __DataBinding__control108(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -470,44 +438,37 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control110() As Label
-            Dim result As Label
             Dim ctrl As New Label()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "lblFooterDesc"
             ' Starts empty; nothing in the item template fills it.
             ctrl.Text = ""
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control111() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ' No binding handler is attached, so the field renders empty unless code sets Value.
             ctrl.ID = "hidFootSlNo"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control112() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim ctrl As New HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
             ' Like hidFootSlNo, this field is never bound and stays empty unless set in code.
             ctrl.ID = "hidFootBmcSlno"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control113() As TextBox
-            Dim result As TextBox
             Dim ctrl As New TextBox()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -516,8 +477,7 @@ Namespace ASP
             ' Browsers do not submit disabled fields, so this TextBox never receives a posted
             ' value.
             CType(ctrl, IAttributeAccessor).SetAttribute("disabled", "true")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
     End Class

@@ -52,86 +52,71 @@ Partial Public Class ip_ipbilledit_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control2() As HtmlMeta
-        Dim result As HtmlMeta
         Dim ctrl As HtmlMeta = New HtmlMeta()
         ' user-scalable=0 and maximum-scale=1.0 stop pinch zoom on mobile browsers.
         ctrl.Content = "width=device-width, initial-scale=1.0, maximum-scale=1.0, user-scalable=0"
         ctrl.Name = "viewport"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control3() As HtmlTitle
-        Dim result As HtmlTitle
         Dim ctrl As HtmlTitle = New HtmlTitle()
         Dim parser As IParserAccessor = ctrl
         ' The literal text becomes the browser's window title.
         parser.AddParsedSubObject(New LiteralControl("IP Bill Edit"))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control4() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ' The "../" path is relative to the page in ~/IP/, so moving the page to another folder
         ' breaks these stylesheet links.
         ctrl.Href = "../css/EMRStyle.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control5() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../css/EMRPatientRecord.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control6() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../CSS/jquery.datetimepicker.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control7() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.min.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control8() As HtmlLink
-        Dim result As HtmlLink
         Dim ctrl As HtmlLink = New HtmlLink()
         ctrl.Href = "../CSS/jquery-DT-pagination.css"
         CType(ctrl, IAttributeAccessor).SetAttribute("rel", "stylesheet")
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text/css")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlHead1() As HtmlHead
-        Dim result As HtmlHead
         ' The "head" tag name makes this control render as the page's head element.
         Dim ctrl As HtmlHead = New HtmlHead("head")
         Head1 = ctrl
@@ -158,8 +143,7 @@ Partial Public Class ip_ipbilledit_aspx
         ' With a render delegate set, the head's children are rendered only through __RenderHead1.
         ' A child added above but not written there does not appear in the page.
         ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __RenderHead1))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     ''' <summary>
@@ -210,17 +194,14 @@ Partial Public Class ip_ipbilledit_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlScriptManager1() As ScriptManager
-        Dim result As ScriptManager
         Dim ctrl As ScriptManager = New ScriptManager()
         ScriptManager1 = ctrl
         ctrl.ID = "ScriptManager1"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtPatientID() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtPatientID = ctrl
         ctrl.TemplateControl = Me
@@ -237,13 +218,11 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "Mandatory txtwrite")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "font-size: 14px; margin-top: 4px;")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnPatientSearch() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btnPatientSearch = ctrl
         ctrl.TemplateControl = Me
@@ -257,13 +236,11 @@ Partial Public Class ip_ipbilledit_aspx
         ' click through its ClientID, and each hidden button therefore needs to stay rendered;
         ' Visible = False would drop it from the page and leave the script without a target.
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnAdvance() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btnAdvance = ctrl
         ctrl.TemplateControl = Me
@@ -271,13 +248,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btnAdvance"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtLabBill() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btLabBill = ctrl
         ctrl.TemplateControl = Me
@@ -285,13 +260,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btLabBill"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtLabBillDetl() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btLabBillDetl = ctrl
         ctrl.TemplateControl = Me
@@ -299,13 +272,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btLabBillDetl"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtRoomRent() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btRoomRent = ctrl
         ctrl.TemplateControl = Me
@@ -313,13 +284,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btRoomRent"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtRoomRentDetl() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btRoomRentDetl = ctrl
         ctrl.TemplateControl = Me
@@ -327,13 +296,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btRoomRentDetl"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtLabBottomRate() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btLabBottomRate = ctrl
         ctrl.TemplateControl = Me
@@ -341,13 +308,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btLabBottomRate"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtPharmBill() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         btPharmBill = ctrl
         ctrl.TemplateControl = Me
@@ -355,13 +320,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "btPharmBill"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlButton6() As Button
-        Dim result As Button
         Dim ctrl As Button = New Button()
         Button6 = ctrl
         ctrl.TemplateControl = Me
@@ -369,13 +332,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "Button6"
         ctrl.Text = "Button"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "display: none")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdIpno() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdIpno = ctrl
         ctrl.TemplateControl = Me
@@ -383,145 +344,121 @@ Partial Public Class ip_ipbilledit_aspx
         ' set it before a hidden button's click, and the server reads what was posted.
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdIpno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdPtno() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdPtno = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdPtno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdDoCode() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdDoCode = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdDoCode"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdAdmDate() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdAdmDate = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdAdmDate"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdUpToDate() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdUpToDate = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdUpToDate"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdBmcSlNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdBmcSlNo = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdBmcSlNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdRmcSlno() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdRmcSlno = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdRmcSlno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdOccupByRent() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdOccupByRent = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdOccupByRent"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdCoPayBasedOn() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdCoPayBasedOn = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdCoPayBasedOn"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdSelectdBmcSlno() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdSelectdBmcSlno = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdSelectdBmcSlno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdSelectedSlNo() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdSelectedSlNo = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdSelectedSlNo"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdLabDetlEdited() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         hdLabDetlEdited = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdLabDetlEdited"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtadmdate() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtadmdate = ctrl
         ctrl.TemplateControl = Me
@@ -533,13 +470,11 @@ Partial Public Class ip_ipbilledit_aspx
         ' readonly only stops typing in the browser. The field still posts its value, and the
         ' server reads whatever arrives.
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtdate() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtdate = ctrl
         ctrl.TemplateControl = Me
@@ -551,13 +486,11 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "txtreadonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtupto() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtupto = ctrl
         ctrl.TemplateControl = Me
@@ -573,13 +506,11 @@ Partial Public Class ip_ipbilledit_aspx
         ' rendered id equals the ID set above; placing the field inside a naming container would
         ' break it. The 'ddmmyyyy' argument sets the date format written into the box.
         CType(ctrl, IAttributeAccessor).SetAttribute("onfocus", "javascript:NewCal('txtupto','ddmmyyyy')")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtsaltn() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtsaltn = ctrl
         ctrl.TemplateControl = Me
@@ -591,13 +522,11 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 20%")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtname() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtname = ctrl
         ctrl.TemplateControl = Me
@@ -608,13 +537,11 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 67.5%")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControllblPolicy() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         ' The "label" tag name makes this render as a label element. Its text is not set here, so
         ' it shows nothing until the server fills it in.
         Dim ctrl As HtmlGenericControl = New HtmlGenericControl("label")
@@ -623,13 +550,11 @@ Partial Public Class ip_ipbilledit_aspx
         ctrl.ID = "lblPolicy"
         ' Only inline styling is set; any policy text comes from the server at run time.
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "color: cornflowerblue;padding: 3%;border-radius: 11%;font-weight: 600;")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtcategory() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtcategory = ctrl
         ctrl.TemplateControl = Me
@@ -639,13 +564,11 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "txtreadonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtdoctor() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtdoctor = ctrl
         ctrl.TemplateControl = Me
@@ -655,13 +578,11 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "txtreadonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControltxtbedno() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()
         txtbedno = ctrl
         ctrl.TemplateControl = Me
@@ -671,8 +592,7 @@ Partial Public Class ip_ipbilledit_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "txtreadonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 End Class
 End Namespace
