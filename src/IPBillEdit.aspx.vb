@@ -46,7 +46,7 @@ Partial Class IP_IPBillEdit
         Dim dt As New DataTable
         Dim TotCrAmnt As Double = 0
         Try
-            ptno = txtPatientID.Value.ToString()
+            ptno = txtPatientID.Value
             ptno = (New PatientBLL).PatientNumberConvert(ptno.Trim)
             txtPatientID.Value = ptno
             hdPtno.Value = ptno
@@ -456,7 +456,7 @@ Partial Class IP_IPBillEdit
                     r("pdn_qty") = DirectCast(.Items(i).FindControl("hidPdnQty"), HtmlInputHidden).Value
                     r("pdn_rate") = DirectCast(.Items(i).FindControl("hidPdnRate"), HtmlInputHidden).Value
                     r("BMN_DISPER") = DirectCast(.Items(i).FindControl("hidBmnDisper"), HtmlInputHidden).Value
-                    r("bmn_disamt") = Convert.ToDouble(Val(DirectCast(.Items(i).FindControl("hidDisAmnt"), HtmlInputHidden).Value.Trim()))
+                    r("bmn_disamt") = Val(DirectCast(.Items(i).FindControl("hidDisAmnt"), HtmlInputHidden).Value.Trim())
                     r("BMN_NETAMT") = DirectCast(.Items(i).FindControl("hidNetAmnt"), HtmlInputHidden).Value
                     r("RPN_COPAYMENTPER") = DirectCast(.Items(i).FindControl("hidCoPaymentPer"), HtmlInputHidden).Value
                     r("RPN_COPAYMENT") = DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value
@@ -488,10 +488,10 @@ Partial Class IP_IPBillEdit
                 r("pdn_qty") = DirectCast(.FindControl("txtFooterQty"), TextBox).Text
                 r("pdn_rate") = DirectCast(.FindControl("txtFooterRate"), TextBox).Text
                 r("BMN_DISPER") = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
-                r("bmn_disamt") = Convert.ToDouble(Val(DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text.Trim))
-                r("BMN_NETAMT") = Convert.ToDouble(Val(DirectCast(.FindControl("txtFooterAmount"), TextBox).Text.Trim))
+                r("bmn_disamt") = Val(DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text.Trim)
+                r("BMN_NETAMT") = Val(DirectCast(.FindControl("txtFooterAmount"), TextBox).Text.Trim)
                 r("RPN_COPAYMENTPER") = DirectCast(.FindControl("txtFooterCoPercent"), TextBox).Text
-                r("RPN_COPAYMENT") = Convert.ToDouble(Val(DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text.Trim))
+                r("RPN_COPAYMENT") = Val(DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text.Trim)
                 r("rpc_scheme") = DirectCast(.FindControl("HidFooterScheme"), HtmlInputHidden).Value
                 If Not Editcnt = 1 Then
                     bottomDt.Rows.Add(r)
