@@ -10,7 +10,6 @@ Partial Class IP_IPBillEdit
     Inherits System.Web.UI.Page
     Dim ptno As String = ""
     Dim ipno As String = ""
-    Dim dmc_slno As String = ""
     Dim DmcSlNo As String = ""
     Dim _genFunc As New GenFunction
     Dim _BillBLL As New BillingBLL
@@ -20,7 +19,6 @@ Partial Class IP_IPBillEdit
     Dim crobj As New IPcreditnoteBLL
     Dim _dt As New DataTable
     Dim dt As New DataTable
-    Dim Newdt As New DataTable
     Dim LabDt As New DataTable
     Dim ipparamDT As New DataTable
     Public decimalcount As Integer
